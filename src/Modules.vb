@@ -53,3 +53,32 @@ Public Class Triangolo
 
     End Sub
 End Class
+
+''' <summary>
+''' The playing time from StartTimer to StopTimer, as whole minutes and the seconds left over:
+''' 125 seconds give 2 and 5.
+''' </summary>
+Public Class DaiTempo
+    Private Inizio As Date
+    Private Durata As TimeSpan
+
+    Public Sub StartTimer()
+        Inizio = Now
+    End Sub
+
+    Public Sub StopTimer()
+        Durata = Now - Inizio
+    End Sub
+
+    Public ReadOnly Property Minuti As Integer
+        Get
+            Return CInt(Math.Floor(Durata.TotalMinutes))
+        End Get
+    End Property
+
+    Public ReadOnly Property Secondi As Integer
+        Get
+            Return Durata.Seconds
+        End Get
+    End Property
+End Class

@@ -122,8 +122,8 @@ Partial Public Class diploma
 
         ' These paths are relative to the current working directory, and a missing file throws out
         ' of PrintPage.
-        e.Graphics.DrawImage(Image.FromFile(".\images\Peedy.jpg"), New Rectangle(820, 120, 171, 138))
-        e.Graphics.DrawImage(Image.FromFile(".\images\arl1.jpg"), New Rectangle(50, 50, 200, 260))
+        e.Graphics.DrawImage(Image.FromFile("./images/Peedy.jpg"), New Rectangle(820, 120, 171, 138))
+        e.Graphics.DrawImage(Image.FromFile("./images/arl1.jpg"), New Rectangle(50, 50, 200, 260))
 
         Dim myBrush As Brush = Brushes.Red
         Dim myBrushora As Brush = Brushes.Aqua
