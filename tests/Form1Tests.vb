@@ -9,6 +9,20 @@ Public Class Form1Tests
         Return {num(n, 0), num(n, 1), num(n, 2), num(n, 3)}
     End Function
 
+    ''' <summary>
+    ''' The colour that the window shows at (x, y) of the control.
+    ''' </summary>
+    Private Function Schermo(ByVal c As Control, ByVal x As Integer, ByVal y As Integer) As Drawing.Color
+        Using b As New Drawing.Bitmap(1, 1), g = Drawing.Graphics.FromImage(b)
+            g.CopyFromScreen(c.PointToScreen(New Drawing.Point(x, y)), Drawing.Point.Empty, New Drawing.Size(1, 1))
+            Return b.GetPixel(0, 0)
+        End Using
+    End Function
+
+    Private Function Colore(ByVal f As Form1, ByVal indice As Integer) As Integer
+        Return Drawing.Color.FromName(DirectCast(Campo(f, "Colore"), String())(indice)).ToArgb()
+    End Function
+
     <Fact>
     Public Sub Avvio_mostra_tavola_pannello_e_saluto()
         Dim f = Avvia()
@@ -75,6 +89,7 @@ Public Class Form1Tests
             Next
             Chiama(f, pulsante.Key)
             Assert.Equal(pulsante.Value, Pezzo(f, 0))
+            Assert.Equal(Colore(f, pulsante.Value(0)), Schermo(f.PicMain, 42, 10).ToArgb())
         Next
         f.Close()
     End Sub
@@ -84,6 +99,7 @@ Public Class Form1Tests
         Dim f = Avvia()
         Gioca(f, 0)
         Assert.True(Dice("ora fai attenzione prima di assegnare il secondo pezzo"))
+        Assert.Equal(Colore(f, Pezzo(f, 0)(0)), Schermo(DirectCast(Campo(f, "Pic"), PictureBox())(0), 42, 10).ToArgb())
         Assert.Equal(1, Campo(f, "NewDispo"))
         Assert.Contains(Pezzo(f, 0)(3), Pezzo(f, 1))
         Gioca(f, 6)
@@ -125,6 +141,7 @@ Public Class Form1Tests
         Chiama(f, "Button11_Click")
         Assert.Equal(0, Campo(f, "NewDispo"))
         Assert.Equal(primo, Pezzo(f, 0))
+        Assert.Equal(Colore(f, primo(0)), Schermo(f.PicMain, 42, 10).ToArgb())
         Chiama(f, "Button11_Click")
         Assert.Equal(0, Campo(f, "NewDispo"))
         Chiama(f, "Button4_Click")

@@ -22,7 +22,7 @@ Public Module Gioco
         Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
         Uscita = New IO.StringWriter
         Console.SetOut(Uscita)
-        Dim f As New Form1
+        Dim f As New Form1 With {.StartPosition = FormStartPosition.Manual}
         f.Show()
         Attendi(100)
         Return f
