@@ -14,9 +14,10 @@ if ! kill -0 $(cat /tmp/.X99-lock 2>/dev/null) 2>/dev/null; then
   setsid Xvfb :99 -screen 0 1024x768x24 </dev/null >/dev/null 2>&1 &
   for _ in $(seq 50); do [ -e /tmp/.X11-unix/X99 ] && break; sleep 0.1; done
 fi
-pgrep -x cupsd >/dev/null || cupsd </dev/null >/dev/null 2>&1
-for _ in $(seq 50); do lpstat -r 2>/dev/null | grep -q "scheduler is running" && break; sleep 0.1; done
+running() { lpstat -r 2>/dev/null | grep -q "scheduler is running"; }
+running || cupsd </dev/null >/dev/null 2>&1
+for _ in $(seq 50); do running && break; sleep 0.1; done
 if ! lpstat -p PDF >/dev/null 2>&1; then
-  lpadmin -p PDF -E -v cups-pdf:/ -P /usr/share/ppd/cups-pdf/CUPS-PDF_noopt.ppd 2>/dev/null
+  lpadmin -p PDF -E -v cups-pdf:/ -P /usr/share/ppd/cups-pdf/CUPS-PDF_noopt.ppd
   lpadmin -d PDF
 fi
