@@ -1,5 +1,3 @@
-Imports System.Drawing.Printing
-
 Public Class DiplomaTests
 
     Private Function Apri(Optional ByVal attesa As Integer = 1500) As diploma
