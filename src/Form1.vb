@@ -46,8 +46,8 @@ Partial Public Class Form1
     ''' </summary>
     Private errore As Integer = 0
     ''' <summary>
-    ''' correct(n) turns True once tile n has been assigned matching its neighbours. Nothing here
-    ''' sets it back to False except Nuovo.
+    ''' correct(n) tells whether tile n, as last assigned, matched its neighbours. Nuovo sets all
+    ''' back to False.
     ''' </summary>
     Private correct(23) As Boolean
     Private TuoTempo As New DaiTempo
@@ -495,9 +495,7 @@ Partial Public Class Form1
 
         ' This call also adds to errore on failure, which covers cells like 11 that are not
         ' checked above.
-        If esatto() = True Then
-            correct(NewDispo) = True        'Se c'è stata la correttezza, setta a True
-        End If
+        correct(NewDispo) = esatto()        'Setta la correttezza di questa assegnazione
     End Sub
     Private Sub MerlinoSogna()
         Merlino.Play("LookRight")
@@ -749,6 +747,7 @@ Partial Public Class Form1
                 Me.Controls.Add(Pic(k))
                 Graphic(k) = Pic(k).CreateGraphics()
                 Graphic(k).Clear(System.Drawing.Color.Transparent)
+                Graphic(k).Dispose()
                 k += 1
 
             Next j
@@ -765,6 +764,7 @@ Partial Public Class Form1
 
             Netgraph = Pic(NewDispo).CreateGraphics
             Netgraph.Clear(System.Drawing.Color.Transparent)
+            Netgraph.Dispose()
             MyRec.DaiRect(Pic(NewDispo))
         Else
             Timer1.Enabled = False
@@ -824,6 +824,7 @@ Partial Public Class Form1
         'Visualizzazione dei dati del vettore lì dove stiamo lavorando:
         If NewDispo > 0 Then
             NewDispo = NewDispo - 1
+            Button4.Enabled = True
             NewGraph = Pic(NewDispo).CreateGraphics
             NewGraph.Clear(System.Drawing.Color.Transparent)
             alto.daiShape(PicMain, 0, 0, Width, 0, Width \ 2, Height \ 2, System.Drawing.Color.FromName(Colore(Num(NewDispo, 0))))

@@ -46,9 +46,10 @@ Public Class Triangolo
         PtArray(1) = New PointF(X2, Y2)
         PtArray(2) = New PointF(x3, Y3)
         myGraphics = MyCanv.CreateGraphics
-        myGraphics.DrawPolygon(m_Pen, PtArray)
         myGraphics.FillPolygon(m_Brush, PtArray)
+        myGraphics.DrawPolygon(m_Pen, PtArray)
         myGraphics.Dispose()
+        m_Brush.Dispose()
 
 
     End Sub

@@ -163,6 +163,7 @@ Partial Public Class diploma
         Next
 
         e.Graphics.DrawString(NomeStringa, myfont, myBrushora, x, y)
+        grafico.Dispose()
 
         ' The certificate is always a single page.
         e.HasMorePages = False
@@ -196,6 +197,7 @@ Partial Public Class diploma
                             "Make sure you currently have access to a printer. A printer must be connected and accessible " & _
                             "for Print Preview to work.", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
+        PPDlg.Dispose()
     End Sub
 
     Private Sub MenuItem3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
@@ -208,6 +210,7 @@ Partial Public Class diploma
         If mypj.ShowDialog() = DialogResult.OK Then
             pdoc.Print()
         End If
+        mypj.Dispose()
 
     End Sub
 
@@ -250,5 +253,6 @@ Partial Public Class diploma
         Next
 
         grafico.DrawString(NomeStringa, myfont, myBrushora, x, y)
+        grafico.Dispose()
     End Sub
 End Class

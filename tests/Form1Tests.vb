@@ -146,6 +146,12 @@ Public Class Form1Tests
         Assert.Equal(0, Campo(f, "NewDispo"))
         Chiama(f, "Button4_Click")
         Assert.Equal(1, Campo(f, "NewDispo"))
+        Gioca(f, 22)
+        Sistema(f)
+        Chiama(f, "Button7_Click")
+        Chiama(f, "Button4_Click")
+        Chiama(f, "Button11_Click")
+        Assert.True(f.Button4.Enabled)
         f.Close()
     End Sub
 
