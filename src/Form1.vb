@@ -72,7 +72,6 @@ Partial Public Class Form1
 
     Private Azione As Integer
     Private Sub CaricaPersonaggio()
-        Dim i As Integer
         Agent1 = New AgentObjects.Agent
         Agent1.Connected = True
         Agent1.Characters.Load(Personaggio, "Merlin.acs")
@@ -174,8 +173,7 @@ Partial Public Class Form1
 
         Dim correct As Boolean = True
         Dim NewGraph As System.Drawing.Graphics
-        Dim i, j As Integer
-        Dim k As Integer
+        Dim i As Integer
 
         Dim Width As Integer = PicMain.Width
         Dim Height As Integer = PicMain.Height
@@ -274,8 +272,6 @@ Partial Public Class Form1
         Timer1.Enabled = True
     End Sub
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Dim MyGraphics As System.Drawing.Graphics
-
         DaiPezzo()      'Va direttamente alla "Dai Pezzo"
         Button4.Enabled = True      'Se va bene lo abilita
         ' Timing starts with the first tile and stops in Assegna when tile 23 is correct.
@@ -290,10 +286,8 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Assegna()
         Dim vero As Boolean = True
-        Dim h As String, d1 As String
-        Dim NewGraph As System.Drawing.Graphics
-        Dim i, j As Integer
-        Dim k As Integer
+        Dim d1 As String
+        Dim j As Integer
 
         'Faccio finta che la pic() sia quella normale
         Dim width As Integer = Pic(1).Width
@@ -882,9 +876,6 @@ Partial Public Class Form1
     ''' Requires a gender choice and a non-empty name; the surname may be left empty.
     ''' </summary>
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
-
-
-        Dim MaleCheck As Boolean = True
 
         If RadioButton1.Checked = False And RadioButton2.Checked = False Then
             Merlino.Speak("Non ho capito se sei maschio o femmina")
