@@ -285,7 +285,6 @@ Partial Public Class Form1
     ''' it judges the whole game.
     ''' </summary>
     Private Sub Assegna()
-        Dim vero As Boolean = True
         Dim d1 As String
         Dim j As Integer
 
@@ -297,7 +296,7 @@ Partial Public Class Form1
         Dim m As String = ".\albo"
         Dim fileout As IO.StreamWriter
 
-        If Maschio = vero Then
+        If Maschio Then
             d1 = "Al nostro " & Nome & " " & Cognome & " viene consegnato il Diploma di merito ..."
         Else
             d1 = "La nostra " & Nome & " " & Cognome & " riceve il suo \emp\Diploma di merito ..."

@@ -99,16 +99,13 @@ Partial Public Class diploma
 
 #End Region
     Private Sub pdoc_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles pdoc.PrintPage
-        Dim vero As Boolean
-        vero = True
-
         Dim grafico As Graphics = Me.CreateGraphics
         ' This clears the form itself, not the printed page.
         grafico.Clear(Color.White)
         e.Graphics.DrawString("Diploma", New Font("Jokerman", 75, FontStyle.Italic), Brushes.Firebrick, 300, 70)
 
         ' True gives the masculine wording, which must match the label set in diploma_Load.
-        If Maschio = vero Then
+        If Maschio Then
             e.Graphics.DrawString("SI CERTIFICA CHE L'ALUNNO", New Font("Garamond", 22, FontStyle.Regular), Brushes.Blue, 300, 250)
         Else
             e.Graphics.DrawString("SI CERTIFICA CHE L'ALUNNA", New Font("Garamond", 22, FontStyle.Regular), Brushes.Blue, 300, 250)
@@ -171,9 +168,7 @@ Partial Public Class diploma
     End Sub
 
     Private Sub diploma_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim vero As Boolean
-        vero = True
-        If Maschio = vero Then
+        If Maschio Then
             Label2.Text = "SI CERTIFICA CHE L'ALUNNO"
         Else
             Label2.Text = "SI CERTIFICA CHE L'ALUNNA"
