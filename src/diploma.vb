@@ -75,8 +75,8 @@ Partial Public Class diploma
     Private Sub MerlinCenter()
         ' Merlin is offset from the form's outer size: an 800x600 form and a 128x128 character
         ' give (647, 422). Results outside the Short range throw OverflowException.
-        Dim X As Short = CShort((Width - (Merlino.Width + 25)))
-        Dim Y As Short = CShort((Height - (Merlino.Height + 50)))
+        Dim X As Short = CShort(Width - (Merlino.Width + 25))
+        Dim Y As Short = CShort(Height - (Merlino.Height + 50))
         Merlino.MoveTo(X, Y)
     End Sub
 
@@ -85,8 +85,7 @@ Partial Public Class diploma
         Merlino.Play("Sad")
         Merlino.Think("questo pappagallo si ficca dappertutto  ...")
         Merlino.Play("Pleased")
-        Dim risp_merlino As String = "Bene, " & Nome & ", " & "ora il documento è ufficiale"
-        Merlino.Speak(risp_merlino)
+        Merlino.Speak("Bene, " & Nome & ", ora il documento è ufficiale")
         MerlinRequest = Merlino.Speak("se vuoi puoi anche stamparlo")
         MerlinRequest = Merlino.Play("Explain")
         ' The \mrk=30\ tag raises Agent1's Bookmark event with ID 30 when Merlin reaches it, which
