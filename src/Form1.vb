@@ -171,7 +171,6 @@ Partial Public Class Form1
     Private Sub DaiPezzo()    'Ora propongo un pezzo
         'Inizio col ciclare
 
-        Dim correct As Boolean = True
         Dim NewGraph As System.Drawing.Graphics
         Dim i As Integer
 
@@ -219,8 +218,7 @@ Partial Public Class Form1
                 'Non si devono toccare, ma devono essere compatibili
             Case 7, 8, 9, 10, 11, 13, 14, 15, 16, 17, 19, 20, 21, 22, 23   ' --> Tipo "1"
                 ' Redraws until the tile holds both the right colour of the left neighbour and the
-                ' bottom colour of the tile above. The local correct is always True and hides the
-                ' field of the same name.
+                ' bottom colour of the tile above.
                 Do
                     intesta = False
                     intesta2 = False
@@ -238,7 +236,7 @@ Partial Public Class Form1
                         End If
                     Next i
                     'A questo punto non servono controlli
-                Loop While intesta <> correct OrElse intesta2 <> correct
+                Loop While intesta <> True OrElse intesta2 <> True
         End Select
 
         NewGraph = PicMain.CreateGraphics
