@@ -283,21 +283,20 @@ Partial Public Class Form1
     ''' it judges the whole game.
     ''' </summary>
     Private Sub Assegna()
-        Dim d1 As String
+        Dim consegna As String
         Dim j As Integer
 
         'Faccio finta che la pic() sia quella normale
-        Dim width As Integer = Pic(1).Width
-        ' VB names ignore case, so Width and Height in the calls below are these locals taken from
-        ' Pic(1). All cells share the same size.
-        Dim height As Integer = Pic(1).Height
-        Dim m As String = ".\albo"
+        Dim Width As Integer = Pic(1).Width
+        ' All cells share the same size.
+        Dim Height As Integer = Pic(1).Height
+        Dim filealbo As String = ".\albo"
         Dim fileout As IO.StreamWriter
 
         If Maschio Then
-            d1 = "Al nostro " & Nome & " " & Cognome & " viene consegnato il Diploma di merito ..."
+            consegna = "Al nostro " & Nome & " " & Cognome & " viene consegnato il Diploma di merito ..."
         Else
-            d1 = "La nostra " & Nome & " " & Cognome & " riceve il suo \emp\Diploma di merito ..."
+            consegna = "La nostra " & Nome & " " & Cognome & " riceve il suo \emp\Diploma di merito ..."
         End If
         alto.daiShape(Pic(NewDispo), 0, 0, Width, 0, Width \ 2, Height \ 2, System.Drawing.Color.FromName(Colore(Num(NewDispo, 0))))
         basso.daiShape(Pic(NewDispo), 0, Height, Width, Height, Width \ 2, Height \ 2, System.Drawing.Color.FromName(Colore(Num(NewDispo, 1))))
@@ -426,7 +425,7 @@ Partial Public Class Form1
 
                         ' Appends one line per flawless winner to the file albo in the current
                         ' directory; AppendText creates the file if it is missing.
-                        fileout = IO.File.AppendText(m)
+                        fileout = IO.File.AppendText(filealbo)
                         fileout.Write(Cognome & " " & Nome & " tempo:  " & min & " minuti e " & sec & " secondi!" & vbCrLf)
                         fileout.Flush()
                         fileout.Close()
@@ -451,7 +450,7 @@ Partial Public Class Form1
                         MerlinRequest = Merlino.Play("Sad")
                         MerlinRequest = Merlino.Speak("fatti da parte, alla solennità ci penso io ...")
                         MerlinRequest = Merlino.Play("Announce")
-                        MerlinRequest = Merlino.Speak(d1)
+                        MerlinRequest = Merlino.Speak(consegna)
 
                         Peedy.Wait(MerlinRequest)
                         PeedyRequest = Peedy.Think("Questa volta sul diploma ci finisco io ...")

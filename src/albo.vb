@@ -16,9 +16,9 @@ Public Class albo
     End Sub
 
     Private Sub albo_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim m As String = ".\albo"
-        If IO.File.Exists(m) Then
-            Me.ListBox1.Items.AddRange(IO.File.ReadAllLines(m))
+        Dim filealbo As String = ".\albo"
+        If IO.File.Exists(filealbo) Then
+            Me.ListBox1.Items.AddRange(IO.File.ReadAllLines(filealbo))
         End If
     End Sub
 End Class
