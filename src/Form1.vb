@@ -520,9 +520,7 @@ Partial Public Class Form1
             ' above it, so they are not checked.
             Case 6, 7, 8, 9, 10, 12, 13, 14, 15, 16, 18, 19, 20, 21, 22 'Verifica se ho:
                 If Num(NewDispo, 3) = Num(NewDispo - 5, 1) Then
-                    errore *= 1
                     Blocco = True
-                    rischio = Blocco
                 Else
                     'Non abbiamo fatto errori 
                 End If
@@ -548,7 +546,6 @@ Partial Public Class Form1
                 If Num(NewDispo, 2) = Num(NewDispo - 1, 3) Then
                     errore -= 1
                     assegnato = True
-                    esatto = assegnato
                 Else
                     'Non abbiamo fatto errori 
                 End If
@@ -556,7 +553,6 @@ Partial Public Class Form1
                 If Num(NewDispo, 0) = Num(NewDispo - 6, 1) Then
                     assegnato = True
                     errore -= 1
-                    esatto = assegnato
                 Else
                     'Non abbiamo fatto errori 
                 End If
@@ -564,7 +560,6 @@ Partial Public Class Form1
                 If Num(NewDispo, 2) = Num(NewDispo - 1, 3) AndAlso Num(NewDispo, 0) = Num(NewDispo - 6, 1) Then
                     errore -= 1
                     assegnato = True
-                    esatto = assegnato
                 Else
                     'Non abbiamo fatto errori 
                 End If
